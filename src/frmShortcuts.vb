@@ -68,7 +68,7 @@ Public Class frmShortcuts
         For Each sColumn As String In vColumns
             If nortaliaINI.GetBool("ShowColumns", sColumn, True, nortaliaINI.gsINIFile) Then
                 vShown.Add(sColumn)
-                lvShortcuts.Columns.Add(sColumn, 110)
+                lvShortcuts.Columns.Add(sColumn, 95)
             End If
         Next
         For Each oShortcut As clsShortcut In ShortcutArray
@@ -130,7 +130,7 @@ Public Class frmShortcuts
                 Exit Sub
             End If
             Dim oShortcut As clsShortcut = CType(lvShortcuts.SelectedItems(0).Tag, clsShortcut)
-            Dim sHotkey As String = InputBox("New hotkey for " & oShortcut.Lnk.FullName & " (e.g. Ctrl+Alt+Z or F7):", "Change Hotkey", oShortcut.Lnk.Hotkey)
+            Dim sHotkey As String = InputBox("New hotkey for " & Path.GetFileName(oShortcut.Lnk.FullName) & " (e.g. Ctrl+Alt+Z or F7):", "Change Hotkey", oShortcut.Lnk.Hotkey)
             ' An empty answer (or Cancel) leaves the shortcut as it is.
             If sHotkey = "" Then
                 Exit Sub
