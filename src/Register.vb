@@ -43,7 +43,8 @@ Module Register
             regkey = Registry.CurrentUser.OpenSubKey("Software", True)
             Dim SubName As String() = regkey.GetSubKeyNames
             Dim nortaliaKeyValue As String
-            If Not SubName.Contains(nortaliaRegKeyName) Then
+            ' Key names match without regard to case (Mono returns them in lower case)
+            If Not SubName.Contains(nortaliaRegKeyName, StringComparer.OrdinalIgnoreCase) Then
                 nortaliaKeyValue = "" 'not there
             Else
                 nortaliaSubkey = regkey.OpenSubKey(nortaliaRegKeyName, True)
