@@ -11,8 +11,8 @@ Public Class frmAbout
         ' On any error the label keeps its designer text, and the error is shown instead of
         ' failing the load.
         Try
-            sName = GetString("Register", "FirstName", "??", gsINIFile)
-            sVendor = GetString("Register", "LastName", "??", gsINIFile)
+            sName = GetString("Register", "FirstName", "", gsINIFile)
+            sVendor = GetString("Register", "LastName", "", gsINIFile)
 
             ' The registration text is added only when both values are non-empty; otherwise only
             ' the version is shown.
