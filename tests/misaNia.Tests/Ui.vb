@@ -16,6 +16,7 @@ Friend Module Ui
     Private ReadOnly Answers As New Queue(Of Action(Of Form))
     Private ReadOnly Answered As New List(Of Form)
     Private ReadOnly Unexpected As New List(Of String)
+    Private AnswerFailure As ExceptionDispatchInfo
     Private Poller As System.Windows.Forms.Timer
 
     ''' <summary>Title and text of each window answered in the current test, in order</summary>
@@ -47,8 +48,10 @@ Friend Module Ui
                          Try
                              Shown.Clear()
                              Unexpected.Clear()
+                             AnswerFailure = Nothing
                              Poll()
                              body(home)
+                             If AnswerFailure IsNot Nothing Then AnswerFailure.Throw()
                              Assert.Empty(Unexpected)
                              Assert.Empty(Answers)
                          Catch ex As Exception
@@ -125,7 +128,14 @@ Friend Module Ui
                                    Unexpected.Add(TextOf(f))
                                    f.Close()
                                Else
-                                   Answers.Dequeue()(f)
+                                   ' WinForms swallows what an event handler throws, so a failed
+                                   ' assertion in an answer is kept for the test.
+                                   Try
+                                       Answers.Dequeue()(f)
+                                   Catch ex As Exception
+                                       If AnswerFailure Is Nothing Then AnswerFailure = ExceptionDispatchInfo.Capture(ex)
+                                       f.Close()
+                                   End Try
                                End If
                            End Sub
         Poller = t
