@@ -5,11 +5,11 @@ Public Class clsShortcut
     Public Location As String
     Public Target As String
 
-    ' Important: these should be read-only
-    Public ReadOnly Ctrl As Boolean
-    Public ReadOnly Alt As Boolean
-    Public ReadOnly Shift As Boolean
-    Public ReadOnly Character As String             ' e.g., if user hits Ctrl+Alt+Z, Character would be "Z"
+    ' Important: only New and UpdateHotkey should set these
+    Public Ctrl As Boolean
+    Public Alt As Boolean
+    Public Shift As Boolean
+    Public Character As String             ' e.g., if user hits Ctrl+Alt+Z, Character would be "Z"
 
     Public Sub New(ByVal objlnk As Object, ByVal sLocation As String)
 
@@ -20,7 +20,6 @@ Public Class clsShortcut
         IsLocal = True
         Location = sLocation
         If IsLocal Then
-            ' ReadOnly fields can be filled ByRef like this only inside the constructor.
             Call Hotkey_StringToParts(Lnk.Hotkey, Alt, Ctrl, Shift, Character)
         End If
 

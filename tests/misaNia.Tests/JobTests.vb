@@ -154,6 +154,7 @@ Public Class JobTests
                       Dim main As frmShortcuts = StartMain()
                       For Each answer As String In {"Ctrl+Shift+K", "Ctrl+J", ""}
                           main.lvShortcuts.Items(0).Selected = True
+                          Dim shortcut As clsShortcut = CType(main.lvShortcuts.Items(0).Tag, clsShortcut)
                           Expect(Sub(f)
                                      f.Controls.OfType(Of TextBox)().Single().Text = answer
                                      f.AcceptButton.PerformClick()
@@ -162,6 +163,8 @@ Public Class JobTests
                           main.mnuChangeHotkey.PerformClick()
                           Assert.Equal("Ctrl+Shift+K", CreateObject("WScript.Shell").CreateShortcut(home & "/Desktop/Editor.lnk").Hotkey)
                           Assert.Equal({"Editor.lnk|Desktop|Ctrl+Shift+K|K|/usr/bin/gedit|/tmp|Normal"}, Ui.Rows(main))
+                          ' The shortcut that was changed holds the new hotkey's parts too.
+                          Assert.Equal("Ctrl+Shift+K", Hotkey_PartsToString(shortcut.Alt, shortcut.Ctrl, shortcut.Shift, shortcut.Character))
                       Next
                       Assert.Contains("Please choose a valid shortcut key", Shown(2))
                   End Sub)
