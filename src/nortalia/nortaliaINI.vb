@@ -49,8 +49,8 @@ Friend NotInheritable Class nortaliaINI
     End Function
 
     ''' <summary>
-    ''' The ANSI entry point fills the buffer with one byte per character, which is why the parsers
-    ''' below read it byte by byte.
+    ''' The ANSI entry point fills the buffer with bytes in the system's ANSI code page, which the
+    ''' parsers below decode with Encoding.Default.
     ''' </summary>
     <DllImport("kernel32.dll")> _
     Private Shared Function GetPrivateProfileSection(ByVal lpAppName As String, _
@@ -260,13 +260,14 @@ Friend NotInheritable Class nortaliaINI
             If bufLen > 0 Then
                 Dim j As Integer
                 Dim item As StringBuilder = New StringBuilder()
+                Dim sText As String = Encoding.Default.GetString(buffer, 0, bufLen)
 
                 ' Loop through the allocated buffer once
-                For j = 0 To bufLen - 1
+                For j = 0 To sText.Length - 1
                     ' You have a 0 and either the next item or a terminating 0
-                    If buffer(j) <> 0 Then
+                    If sText(j) <> vbNullChar Then
                         ' Not a 0 then append the value
-                        item.Append(ChrW(buffer(j)))
+                        item.Append(sText(j))
                     Else
                         ' the character is a 0 so stop
                         If item.Length > 0 Then
@@ -335,13 +336,14 @@ Friend NotInheritable Class nortaliaINI
             If bufLen > 0 Then
                 Dim j As Integer
                 Dim item As StringBuilder = New StringBuilder()
+                Dim sText As String = Encoding.Default.GetString(buffer, 0, bufLen)
 
                 ' Loop through the allocated buffer once
-                For j = 0 To bufLen - 1
+                For j = 0 To sText.Length - 1
                     ' You have a 0 and either the next item or a terminating 0
-                    If buffer(j) <> 0 Then
+                    If sText(j) <> vbNullChar Then
                         ' Not a 0 then append the value
-                        item.Append(ChrW(buffer(j)))
+                        item.Append(sText(j))
                     Else
                         ' the character is a 0 so stop
                         If item.Length > 0 Then
