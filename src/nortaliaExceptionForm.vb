@@ -53,7 +53,7 @@ Public Class nortaliaExceptionForm
         If ex.Message IsNot Nothing Then
             sTxt = sTxt + ex.Message + vbCrLf
         Else
-            sTxt = sTxt + "None"
+            sTxt = sTxt + "None" + vbCrLf
         End If
 
         sTxt = sTxt + sUnderline + "Member" + sUnderline + vbCrLf
