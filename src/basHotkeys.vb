@@ -10,7 +10,7 @@ Module basHotkeys
     ''' </summary>
     Public Sub Hotkey_StringToParts(ByVal FullString As String, ByRef Alt As Boolean, ByRef Ctrl As Boolean, ByRef Shift As Boolean, ByRef Character As String)
 
-        ' HotKeyString is expected to be something like ALT+SHIFT+Z, ALT+Z, CTRL+SHIFT+F7, etc.
+        ' FullString is expected to be something like ALT+SHIFT+Z, ALT+Z, CTRL+SHIFT+F7, etc.
         '   (can be in any case)
 
         Dim vArray() As String

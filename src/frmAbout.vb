@@ -6,18 +6,18 @@ Public Class frmAbout
     Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim sName As String
-        Dim sVendor As String
+        Dim sLastName As String
 
         ' On any error the label keeps its designer text, and the error is shown instead of
         ' failing the load.
         Try
             sName = GetString("Register", "FirstName", "", gsINIFile)
-            sVendor = GetString("Register", "LastName", "", gsINIFile)
+            sLastName = GetString("Register", "LastName", "", gsINIFile)
 
             ' The registration text is added only when both values are non-empty; otherwise only
             ' the version is shown.
-            If (sName <> "") And (sVendor <> "") Then
-                lblVersion.Text = "Version " & Application.ProductVersion & " - Registered to " & sName & " " & sVendor
+            If (sName <> "") And (sLastName <> "") Then
+                lblVersion.Text = "Version " & Application.ProductVersion & " - Registered to " & sName & " " & sLastName
             Else
                 lblVersion.Text = "Version " & Application.ProductVersion
             End If

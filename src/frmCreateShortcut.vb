@@ -29,7 +29,7 @@ Public Class frmCreateShortcut
 #Region "Form_settings"
     Private Sub SaveSettings()
         Try
-            Dim temp As Integer
+            Dim iWindowStyle As Integer
             nortaliaINI.WriteString("Create", "Filename", Me.txtFileName.Text, nortaliaINI.gsINIFile)
             nortaliaINI.WriteString("Create", "Target", Me.txtTarget.Text, nortaliaINI.gsINIFile)
             nortaliaINI.WriteString("Create", "StartIn", Me.txtStartIn.Text, nortaliaINI.gsINIFile)
@@ -40,15 +40,15 @@ Public Class frmCreateShortcut
             ' These codes are the WScript.Shell WindowStyle values (1 normal, 3 maximized, 7
             ' minimized) and must match the Select Case in LoadSettings.
             If (Me.optionNormal.Checked) Then
-                temp = 1
+                iWindowStyle = 1
             ElseIf (Me.optionMaximized.Checked) Then
-                temp = 3
+                iWindowStyle = 3
             ElseIf (Me.optionMinimized.Checked) Then
-                temp = 7
+                iWindowStyle = 7
             Else
-                temp = 1
+                iWindowStyle = 1
             End If
-            nortaliaINI.WriteInt("Create", "WindowStyle", temp, nortaliaINI.gsINIFile)
+            nortaliaINI.WriteInt("Create", "WindowStyle", iWindowStyle, nortaliaINI.gsINIFile)
         Catch ex As Exception
             nortaliaUtils.ShowExceptionDialog(ex, Me)
         End Try
@@ -119,7 +119,7 @@ Public Class frmCreateShortcut
         Dim oLink As Object
         Try
             Dim sHotkey As String = ""
-            Dim sMyDocs As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop)
+            Dim sDesktop As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop)
             Dim sFile As String = txtFileName.Text
             ' check that sFile is non-empty and valid:
             If sFile = "" Then
@@ -138,7 +138,7 @@ Public Class frmCreateShortcut
 
             ' This must stay the same path passed to oShell.CreateShortcut below, or the overwrite
             ' prompt checks a different file.
-            Dim Fullname As String = sMyDocs & "\" & sFile
+            Dim Fullname As String = sDesktop & "\" & sFile
             If System.IO.File.Exists(Fullname) Then
                 If MsgBox("The shortcut file " & Fullname & " is in use. Overwrite?", vbQuestion Or vbYesNo) = vbNo Then
                     Exit Sub
@@ -170,7 +170,7 @@ Public Class frmCreateShortcut
             oShell = CreateObject("WScript.Shell")                                          'get a handle for shell object
             ' This only builds the shortcut object in memory; nothing is written to disk until
             ' Save.
-            oLink = oShell.CreateShortcut(sMyDocs & "\" & sFile)
+            oLink = oShell.CreateShortcut(sDesktop & "\" & sFile)
             'the link object has properties which map to the Properties dialog box for shortcuts
             'first, the simplest one -- path to invoked program
             oLink.TargetPath = sTarget

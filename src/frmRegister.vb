@@ -2,7 +2,7 @@ Imports misaNia.nortalia
  
 Public Class frmRegister
  
-    Private Sub txtCancel_Click(sender As System.Object, e As System.EventArgs) Handles cmdCancel.Click
+    Private Sub cmdCancel_Click(sender As System.Object, e As System.EventArgs) Handles cmdCancel.Click
         Close()
     End Sub
 
