@@ -37,16 +37,16 @@ Public Class frmCreateShortcut
             nortaliaINI.WriteString("Create", "Ctrl", Me.chkCtrl.Checked.ToString, nortaliaINI.gsINIFile)
             nortaliaINI.WriteString("Create", "Shift", Me.chkShift.Checked.ToString, nortaliaINI.gsINIFile)
             nortaliaINI.WriteString("Create", "Character", Me.txtCharacter.Text, nortaliaINI.gsINIFile)
-            ' These codes are the WScript.Shell WindowStyle values (1 normal, 3 maximized, 7
-            ' minimized) and must match the Select Case in LoadSettings.
+            ' These codes are the WScript.Shell WindowStyle values and must match the Select Case
+            ' in LoadSettings.
             If (Me.optionNormal.Checked) Then
-                iWindowStyle = 1
+                iWindowStyle = Main.eWindowStyle.Normal
             ElseIf (Me.optionMaximized.Checked) Then
-                iWindowStyle = 3
+                iWindowStyle = Main.eWindowStyle.Maximized
             ElseIf (Me.optionMinimized.Checked) Then
-                iWindowStyle = 7
+                iWindowStyle = Main.eWindowStyle.Minimized
             Else
-                iWindowStyle = 1
+                iWindowStyle = Main.eWindowStyle.Normal
             End If
             nortaliaINI.WriteInt("Create", "WindowStyle", iWindowStyle, nortaliaINI.gsINIFile)
         Catch ex As Exception
@@ -66,14 +66,14 @@ Public Class frmCreateShortcut
             Me.chkShift.Checked = nortaliaINI.GetBool("Create", "Shift", False, nortaliaINI.gsINIFile)
             Me.txtCharacter.Text = nortaliaINI.GetString("Create", "Character", "", nortaliaINI.gsINIFile)
             ' A missing or unknown WindowStyle value falls back to Normal.
-            Select Case nortaliaINI.GetInt("Create", "WindowStyle", 1, nortaliaINI.gsINIFile)
-                Case 1
+            Select Case nortaliaINI.GetInt("Create", "WindowStyle", Main.eWindowStyle.Normal, nortaliaINI.gsINIFile)
+                Case Main.eWindowStyle.Normal
                     Me.optionNormal.Checked = True
 
-                Case 7
+                Case Main.eWindowStyle.Minimized
                     Me.optionMinimized.Checked = True
 
-                Case 3
+                Case Main.eWindowStyle.Maximized
                     Me.optionMaximized.Checked = True
 
                 Case Else
